@@ -40,7 +40,10 @@ Public Class ShowBox
         ' Api and Regex come from the hidden grid columns of this row.
         inentifier.Api = CType(DGV.Rows(inentifier.Index).Cells("api").Value, String)
         inentifier.Regex = CType(DGV.Rows(inentifier.Index).Cells("regex").Value, String)
-        DGV.Rows(inentifier.Index).Cells("ShortUrl").Value = GetShortUrl(inentifier)
+        Dim u As String = GetShortUrl(inentifier)
+        ' Written on the grid's own thread: cells written from several workers at once corrupt the
+        ' grid's repaint region under Mono.
+        DGV.Invoke(Sub() DGV.Rows(inentifier.Index).Cells("ShortUrl").Value = u)
     End Sub
     Private Sub DGV_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellClick
         Dim gv As DataGridView = CType(sender, DataGridView)
@@ -65,10 +68,12 @@ Public Class ShowBox
     Private Sub MakeShortUrl_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles MakeShortUrl.DoWork
         Dim inentifier As New UrlTypeStructure
         inentifier.Url = e.Argument
-        For C As Integer = 0 To DGV.Rows.Count - 1
-            ' Cleared first so copy and open never act on a link from the previous run.
-            DGV.Rows(C).Cells("ShortUrl").Value = ""
-        Next
+        DGV.Invoke(Sub()
+                       For C As Integer = 0 To DGV.Rows.Count - 1
+                           ' Cleared first so copy and open never act on a link from the previous run.
+                           DGV.Rows(C).Cells("ShortUrl").Value = ""
+                       Next
+                   End Sub)
         For C As Integer = 0 To DGV.Rows.Count - 1
             inentifier.Index = C
             ' The structure is boxed when passed as Object, so each worker gets its own copy with
