@@ -80,7 +80,7 @@ Partial Class ShowBox
         DataGridViewCellStyle6.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
         Me.DGV.RowHeadersDefaultCellStyle = DataGridViewCellStyle6
         Me.DGV.RowHeadersVisible = False
-        Me.DGV.RowTemplate.Height = 20
+        Me.DGV.RowTemplate.Height = 22
         Me.DGV.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.DGV.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.CellSelect
         Me.DGV.Size = New System.Drawing.Size(538, 279)
