@@ -6,6 +6,10 @@ Public Class MainFormTests
     Const Api As String = "http://127.0.0.1:8766/api?url="
     Const LinkPattern As String = "http://127\.0\.0\.1:8766/\d+"
     Const LongUrl As String = "https://example.com/a/long/path?q=1&r=2"
+    ''' <summary>
+    ''' Two URL types of the stand-in, with a line of too few fields between them.
+    ''' </summary>
+    Shared ReadOnly TwoTypes() As String = {"一号" & vbTab & Api & vbTab & LinkPattern, "too few" & vbTab & Api, "二号" & vbTab & Api & vbTab & LinkPattern}
 
     Shared Sub New()
         Dim Listener As HttpListener = stubs.ShortLinkStub.Listen(Port)
@@ -16,25 +20,24 @@ Public Class MainFormTests
 
     <Fact>
     Public Sub StartListsTheDataFileTypesAllCheckedAndSelectAllTogglesEveryRow()
-        Using Form As MainForm = OpenMainForm("一号" & vbTab & Api & vbTab & LinkPattern, "too few" & vbTab & Api, "二号" & vbTab & Api & vbTab & LinkPattern)
+        Using Form As MainForm = OpenMainForm(TwoTypes)
             Dim Grid As DataGridView = Form.ShowBox.DGV
-            Assert.Equal({"一号", "二号"}, Grid.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells("UrlType").Value)))
-            Assert.Equal({True, True}, Selected(Grid))
+            Assert.Equal({"一号", "二号"}, Values(Grid, "UrlType"))
+            Assert.Equal({"True", "True"}, Values(Grid, "selected"))
             Form.ShowBox.CheckBox.Checked = False
-            Assert.Equal({False, False}, Selected(Grid))
+            Assert.Equal({"False", "False"}, Values(Grid, "selected"))
             Form.ShowBox.CheckBox.Checked = True
-            Assert.Equal({True, True}, Selected(Grid))
+            Assert.Equal({"True", "True"}, Values(Grid, "selected"))
         End Using
     End Sub
 
     <Fact>
     Public Sub GenerateFillsCheckedRowsWithALinkToTheLongUrlAndClearsThemOnTheNextRun()
-        Using Form As MainForm = OpenMainForm("一号" & vbTab & Api & vbTab & LinkPattern, "二号" & vbTab & Api & vbTab & LinkPattern)
+        Using Form As MainForm = OpenMainForm(TwoTypes)
             Dim Grid As DataGridView = Form.ShowBox.DGV
             Grid.Rows(1).Cells("selected").Value = False
             Generate(Form, LongUrl)
-            Dim Link As String = Grid.Rows(0).Cells("ShortUrl").Value
-            Dim Request As HttpWebRequest = WebRequest.Create(Link)
+            Dim Request As HttpWebRequest = WebRequest.Create(Grid.Rows(0).Cells("ShortUrl").Value)
             Request.AllowAutoRedirect = False
             Using Response As HttpWebResponse = Request.GetResponse()
                 Assert.Equal(HttpStatusCode.Redirect, Response.StatusCode)
@@ -44,22 +47,21 @@ Public Class MainFormTests
 
             Grid.Rows(0).Cells("selected").Value = False
             Generate(Form, LongUrl)
-            Assert.Equal("", Grid.Rows(0).Cells("ShortUrl").Value)
+            Assert.Equal({"", ""}, Values(Grid, "ShortUrl"))
         End Using
     End Sub
 
     <Fact>
     Public Sub ARowStaysEmptyWhenItsServiceFailsOrItsAnswerDoesNotMatch()
         Using Form As MainForm = OpenMainForm("无此服务" & vbTab & "http://127.0.0.1:8766/api/none?url=" & vbTab & LinkPattern, "不匹配" & vbTab & Api & vbTab & "https://\w+\.gd/\w+")
-            Dim Grid As DataGridView = Form.ShowBox.DGV
             Generate(Form, LongUrl)
-            Assert.Equal({"", ""}, Grid.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells("ShortUrl").Value)))
+            Assert.Equal({"", ""}, Values(Form.ShowBox.DGV, "ShortUrl"))
         End Using
     End Sub
 
     <Fact>
     Public Sub CopyPutsTheRowsLinkOnTheClipboardAndDoesNothingForAnEmptyRow()
-        Using Form As MainForm = OpenMainForm("一号" & vbTab & Api & vbTab & LinkPattern, "二号" & vbTab & Api & vbTab & LinkPattern)
+        Using Form As MainForm = OpenMainForm(TwoTypes)
             Dim Grid As DataGridView = Form.ShowBox.DGV
             Dim Link As String = "http://127.0.0.1:8766/42"
             Grid.Rows(0).Cells("ShortUrl").Value = Link
@@ -100,8 +102,8 @@ Public Class MainFormTests
         Return Form
     End Function
 
-    Private Shared Function Selected(ByVal Grid As DataGridView) As IEnumerable(Of Boolean)
-        Return Grid.Rows.Cast(Of DataGridViewRow).Select(Function(R) CBool(R.Cells("selected").Value)).ToList()
+    Private Shared Function Values(ByVal Grid As DataGridView, ByVal Column As String) As String()
+        Return Grid.Rows.Cast(Of DataGridViewRow).Select(Function(R) CStr(R.Cells(Column).Value)).ToArray()
     End Function
 
     ''' <summary>
