@@ -35,13 +35,14 @@ Public Module ShortLinkStub
     Sub Answer(ByVal Request As HttpListenerRequest, ByVal Response As HttpListenerResponse)
         Dim Path As String = Request.Url.AbsolutePath.TrimStart("/"c)
         If Path = "api" Then
+            Dim Url As String = Request.QueryString("url")
             Dim LongUrl As Uri = Nothing
-            If Not Uri.TryCreate(Request.QueryString("url"), UriKind.Absolute, LongUrl) _
+            If Not Uri.TryCreate(Url, UriKind.Absolute, LongUrl) _
                 OrElse (LongUrl.Scheme <> "http" AndAlso LongUrl.Scheme <> "https") Then
                 Write(Response, 400, "url must be an absolute http or https URL")
                 Return
             End If
-            Links.Add(Request.QueryString("url"))
+            Links.Add(Url)
             Write(Response, 200, Request.Url.GetLeftPart(UriPartial.Authority) & "/" & (Links.Count - 1))
             Return
         End If
