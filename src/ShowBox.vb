@@ -33,16 +33,15 @@ Public Class ShowBox
     Private Sub DoWorks(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
         Dim inentifier As New UrlTypeStructure
         inentifier = CType(e.Argument, UrlTypeStructure)
-        ' Unchecked rows are skipped and keep the empty ShortUrl set before the run.
-        If DGV.Rows(inentifier.Index).Cells("selected").Value = False Then
+        ' Unchecked rows are skipped and keep the empty ShortUrl set before the run. Cells are read
+        ' and written on the grid's own thread, as the user edits and the grid paints them there.
+        If DGV.Invoke(Function() DGV.Rows(inentifier.Index).Cells("selected").Value) = False Then
             Exit Sub
         End If
         ' Api and Regex come from the hidden grid columns of this row.
-        inentifier.Api = CType(DGV.Rows(inentifier.Index).Cells("api").Value, String)
-        inentifier.Regex = CType(DGV.Rows(inentifier.Index).Cells("regex").Value, String)
+        inentifier.Api = DGV.Invoke(Function() CType(DGV.Rows(inentifier.Index).Cells("api").Value, String))
+        inentifier.Regex = DGV.Invoke(Function() CType(DGV.Rows(inentifier.Index).Cells("regex").Value, String))
         Dim u As String = GetShortUrl(inentifier)
-        ' Written on the grid's own thread: cells written from several workers at once corrupt the
-        ' grid's repaint region under Mono.
         DGV.Invoke(Sub() DGV.Rows(inentifier.Index).Cells("ShortUrl").Value = u)
     End Sub
     Private Sub DGV_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellClick
