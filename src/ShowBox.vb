@@ -42,7 +42,8 @@ Public Class ShowBox
         inentifier.Api = DGV.Invoke(Function() CType(DGV.Rows(inentifier.Index).Cells("api").Value, String))
         inentifier.Regex = DGV.Invoke(Function() CType(DGV.Rows(inentifier.Index).Cells("regex").Value, String))
         Dim u As String = GetShortUrl(inentifier)
-        DGV.Invoke(Sub() DGV.Rows(inentifier.Index).Cells("ShortUrl").Value = u)
+        ' A worker replaced by a later run (see MakeShortUrl_DoWork) drops its link.
+        DGV.Invoke(Sub() If sender Is Bw(inentifier.Index) Then DGV.Rows(inentifier.Index).Cells("ShortUrl").Value = u)
     End Sub
     Private Sub DGV_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellClick
         Dim gv As DataGridView = CType(sender, DataGridView)
@@ -71,6 +72,13 @@ Public Class ShowBox
                        For C As Integer = 0 To DGV.Rows.Count - 1
                            ' Cleared first so copy and open never act on a link from the previous run.
                            DGV.Rows(C).Cells("ShortUrl").Value = ""
+                           ' A worker still busy with the previous run is replaced, so this run can start
+                           ' the row again.
+                           If Bw(C).IsBusy Then
+                               Bw(C) = New BackgroundWorker
+                               Bw(C).WorkerSupportsCancellation = True
+                               AddHandler Bw(C).DoWork, AddressOf DoWorks
+                           End If
                        Next
                    End Sub)
         For C As Integer = 0 To DGV.Rows.Count - 1

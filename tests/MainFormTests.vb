@@ -37,17 +37,33 @@ Public Class MainFormTests
             Dim Grid As DataGridView = Form.ShowBox.DGV
             Grid.Rows(1).Cells("selected").Value = False
             Generate(Form, LongUrl)
-            Dim Request As HttpWebRequest = WebRequest.Create(Grid.Rows(0).Cells("ShortUrl").Value)
-            Request.AllowAutoRedirect = False
-            Using Response As HttpWebResponse = Request.GetResponse()
-                Assert.Equal(HttpStatusCode.Redirect, Response.StatusCode)
-                Assert.Equal(LongUrl, Response.Headers("Location"))
-            End Using
+            Assert.Equal(LongUrl, RedirectTarget(Grid.Rows(0).Cells("ShortUrl").Value))
             Assert.Equal("", Grid.Rows(1).Cells("ShortUrl").Value)
 
             Grid.Rows(0).Cells("selected").Value = False
             Generate(Form, LongUrl)
             Assert.Equal({"", ""}, Values(Grid, "ShortUrl"))
+        End Using
+
+        ' A run started while a row is still busy with the previous one runs every row again. The
+        ' slow service holds the first request open until the second arrives, then closes both.
+        Dim Slow As New TcpListener(IPAddress.Loopback, 8767)
+        Slow.Start()
+        Dim Holder As New Thread(Sub()
+                                     Using First As TcpClient = Slow.AcceptTcpClient(), Second As TcpClient = Slow.AcceptTcpClient()
+                                     End Using
+                                     Slow.Stop()
+                                 End Sub)
+        Holder.IsBackground = True
+        Holder.Start()
+        Using Form As MainForm = OpenMainForm("慢" & vbTab & "http://127.0.0.1:8767/?url=" & vbTab & LinkPattern, TwoTypes(0))
+            Form.LongUrl.Text = "https://example.com/first"
+            Form.Generate.PerformClick()
+            Do While Form.ShowBox.MakeShortUrl.IsBusy
+                Application.DoEvents()
+            Loop
+            Generate(Form, LongUrl)
+            Assert.Equal(LongUrl, RedirectTarget(Form.ShowBox.DGV.Rows(1).Cells("ShortUrl").Value))
         End Using
     End Sub
 
@@ -119,6 +135,18 @@ Public Class MainFormTests
             Application.DoEvents()
         Loop
     End Sub
+
+    ''' <summary>
+    ''' The address the stand-in redirects this short link to.
+    ''' </summary>
+    Private Shared Function RedirectTarget(ByVal Link As String) As String
+        Dim Request As HttpWebRequest = WebRequest.Create(Link)
+        Request.AllowAutoRedirect = False
+        Using Response As HttpWebResponse = Request.GetResponse()
+            Assert.Equal(HttpStatusCode.Redirect, Response.StatusCode)
+            Return Response.Headers("Location")
+        End Using
+    End Function
 
     ''' <summary>
     ''' Raises the grid's CellClick on this cell, as a mouse click on it does.
