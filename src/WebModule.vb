@@ -54,6 +54,8 @@ Module WebModule
         ' Always decoded as UTF-8, whatever charset the server declares.
         Dim reader = New StreamReader(response.GetResponseStream(), Encoding.GetEncoding("UTF-8"))
         Dim Content As String = reader.ReadToEnd()
+        reader.Close()
+        response.Close()
 
         W.Cookies = Cookie
         W.Content = Content
