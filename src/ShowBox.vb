@@ -60,6 +60,9 @@ Public Class ShowBox
                 If u = "" Then Exit Sub
                 Process.Start(u)
             End If
+        Catch ex As Runtime.InteropServices.ExternalException
+            ' A busy clipboard or a link that can't be opened is told to the user.
+            MsgBox(ex.Message)
         Catch ex As Exception
 
         End Try
