@@ -31,19 +31,19 @@ Public Class ShowBox
     End Sub
 
     Private Sub DoWorks(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim inentifier As New UrlTypeStructure
-        inentifier = CType(e.Argument, UrlTypeStructure)
+        Dim T As New UrlTypeStructure
+        T = CType(e.Argument, UrlTypeStructure)
         ' Unchecked rows are skipped and keep the empty ShortUrl set before the run. Cells are read
         ' and written on the grid's own thread, as the user edits and the grid paints them there.
-        If DGV.Invoke(Function() DGV.Rows(inentifier.Index).Cells("selected").Value) = False Then
+        If DGV.Invoke(Function() DGV.Rows(T.Index).Cells("selected").Value) = False Then
             Exit Sub
         End If
         ' Api and Regex come from the hidden grid columns of this row.
-        inentifier.Api = DGV.Invoke(Function() CType(DGV.Rows(inentifier.Index).Cells("api").Value, String))
-        inentifier.Regex = DGV.Invoke(Function() CType(DGV.Rows(inentifier.Index).Cells("regex").Value, String))
-        Dim u As String = GetShortUrl(inentifier)
+        T.Api = DGV.Invoke(Function() CType(DGV.Rows(T.Index).Cells("api").Value, String))
+        T.Regex = DGV.Invoke(Function() CType(DGV.Rows(T.Index).Cells("regex").Value, String))
+        Dim u As String = GetShortUrl(T)
         ' A worker replaced by a later run (see MakeShortUrl_DoWork) drops its link.
-        DGV.Invoke(Sub() If sender Is Bw(inentifier.Index) Then DGV.Rows(inentifier.Index).Cells("ShortUrl").Value = u)
+        DGV.Invoke(Sub() If sender Is Bw(T.Index) Then DGV.Rows(T.Index).Cells("ShortUrl").Value = u)
     End Sub
     Private Sub DGV_CellClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DGV.CellClick
         Dim gv As DataGridView = CType(sender, DataGridView)
@@ -69,8 +69,8 @@ Public Class ShowBox
     End Sub
 
     Private Sub MakeShortUrl_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles MakeShortUrl.DoWork
-        Dim inentifier As New UrlTypeStructure
-        inentifier.Url = e.Argument
+        Dim T As New UrlTypeStructure
+        T.Url = e.Argument
         DGV.Invoke(Sub()
                        For C As Integer = 0 To DGV.Rows.Count - 1
                            ' Cleared first so copy and open never act on a link from the previous run.
@@ -85,10 +85,10 @@ Public Class ShowBox
                        Next
                    End Sub)
         For C As Integer = 0 To DGV.Rows.Count - 1
-            inentifier.Index = C
+            T.Index = C
             ' The structure is boxed when passed as Object, so each worker gets its own copy with
             ' its own Index.
-            Bw(C).RunWorkerAsync(inentifier)
+            Bw(C).RunWorkerAsync(T)
         Next
     End Sub
 End Class
