@@ -19,8 +19,7 @@ Public Class ShowBox
         DGV.Rows.Clear()
         CheckBox.Checked = True
         For C As Integer = 0 To UrlTypes.Count - 1
-            Dim T As New UrlTypeStructure
-            T = UrlTypes(C)
+            Dim T As UrlTypeStructure = UrlTypes(C)
             ' Cell order follows the column order. The button texts must match the values
             ' CellClick compares against.
             DGV.Rows.Add(True, T.UrlType, T.Api, T.Regex, "", "复制", "测试")
@@ -31,16 +30,15 @@ Public Class ShowBox
     End Sub
 
     Private Sub DoWorks(ByVal sender As Object, ByVal e As System.ComponentModel.DoWorkEventArgs)
-        Dim T As New UrlTypeStructure
-        T = CType(e.Argument, UrlTypeStructure)
+        Dim T As UrlTypeStructure = e.Argument
         ' Unchecked rows are skipped and keep the empty ShortUrl set before the run. Cells are read
         ' and written on the grid's own thread, as the user edits and the grid paints them there.
         If DGV.Invoke(Function() DGV.Rows(T.Index).Cells("selected").Value) = False Then
             Exit Sub
         End If
         ' Api and Regex come from the hidden grid columns of this row.
-        T.Api = DGV.Invoke(Function() CType(DGV.Rows(T.Index).Cells("api").Value, String))
-        T.Regex = DGV.Invoke(Function() CType(DGV.Rows(T.Index).Cells("regex").Value, String))
+        T.Api = DGV.Invoke(Function() DGV.Rows(T.Index).Cells("api").Value)
+        T.Regex = DGV.Invoke(Function() DGV.Rows(T.Index).Cells("regex").Value)
         Dim u As String = GetShortUrl(T)
         ' A worker replaced by a later run (see MakeShortUrl_DoWork) drops its link.
         DGV.Invoke(Sub() If sender Is Bw(T.Index) Then DGV.Rows(T.Index).Cells("ShortUrl").Value = u)
