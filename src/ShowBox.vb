@@ -37,7 +37,7 @@ Public Class ShowBox
             Exit Sub
         End If
         ' Api and Regex come from the hidden grid columns of this row.
-        T.Api = DGV.Invoke(Function() DGV.Rows(T.Index).Cells("api").Value)
+        T.Api = DGV.Invoke(Function() DGV.Rows(T.Index).Cells("Api").Value)
         T.Regex = DGV.Invoke(Function() DGV.Rows(T.Index).Cells("regex").Value)
         Dim u As String = GetShortUrl(T)
         ' A worker replaced by a later run (see MakeShortUrl_DoWork) drops its link.
@@ -48,13 +48,13 @@ Public Class ShowBox
         Try
             ' Button cells are recognised by their text, not by column.
             If gv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "复制" Then
-                Dim u As String = gv.Rows(e.RowIndex).Cells("shorturl").Value
+                Dim u As String = gv.Rows(e.RowIndex).Cells("ShortUrl").Value
                 If u = "" Then Exit Sub
                 Clipboard.SetText(u)
                 MsgBox(u & "已经复制到粘贴板")
             End If
             If gv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = "测试" Then
-                Dim u As String = gv.Rows(e.RowIndex).Cells("shorturl").Value
+                Dim u As String = gv.Rows(e.RowIndex).Cells("ShortUrl").Value
                 If u = "" Then Exit Sub
                 Process.Start(u)
             End If
