@@ -23,10 +23,9 @@ Module WebModule
         End If
 
 
-        Dim utf8Encoding As Encoding = Encoding.GetEncoding("UTF-8") '处理乱码
         ' Nothing is treated as empty, which makes the request a GET.
         If W.PostData Is Nothing Then W.PostData = ""
-        Dim postBytes As Byte() = utf8Encoding.GetBytes(W.PostData.ToString())
+        Dim postBytes As Byte() = Encoding.UTF8.GetBytes(W.PostData) '处理乱码
 
         Dim request = TryCast(WebRequest.Create(W.Url), HttpWebRequest)
         request.KeepAlive = True
@@ -52,7 +51,7 @@ Module WebModule
         ' session.
         Cookie.Add(response.Cookies)
         ' Always decoded as UTF-8, whatever charset the server declares.
-        Dim reader = New StreamReader(response.GetResponseStream(), Encoding.GetEncoding("UTF-8"))
+        Dim reader = New StreamReader(response.GetResponseStream(), Encoding.UTF8)
         Dim Content As String = reader.ReadToEnd()
         reader.Close()
         response.Close()
@@ -66,15 +65,13 @@ Module WebModule
     ''' For example, ("a[b]c", "[", "]") gives "b".
     ''' </summary>
     Public Function CutData(ByVal Content As String, ByVal StartStr As String, ByVal EndStr As String) As String
-        Dim Result As String = ""
         Dim s() As String
         s = Split(Content, StartStr, 2)
         If s.Length < 2 Then Return ""
         Content = s(1)
         s = Split(Content, EndStr, 2)
         If s.Length < 2 Then Return ""
-        Result = s(0)
-        Return Result
+        Return s(0)
     End Function
 
 End Module
